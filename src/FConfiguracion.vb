@@ -17,7 +17,7 @@ Public Class FConfiguracion
 #Region "Constructor de la clase"
 
     Public Sub New(ByVal lHorarios As List(Of Horario), ByVal datosInscripcion As DatosInscripcion, ByVal datosInscripcion2 As DatosInscripcion,
-                   ByVal condicion As Calcular_Ciclo_Periodo.Modalidad.CONDICIONALUMNOS, ByVal tiempo As Int16)
+                   ByVal condicion As Modalidad.CONDICIONALUMNOS, ByVal tiempo As Int16)
         ' La llamada a InitializeComponent es requerida por el Diseñador.
         InitializeComponent()
 
@@ -67,7 +67,7 @@ Public Class FConfiguracion
 
 #Region "Métodos Privdos"
 
-    Private Sub InicializarEncabezados(ByVal condicion As Calcular_Ciclo_Periodo.Modalidad.CONDICIONALUMNOS, ByVal tiempo As Int16)
+    Private Sub InicializarEncabezados(ByVal condicion As Modalidad.CONDICIONALUMNOS, ByVal tiempo As Int16)
 
         ' With tiempo = 30 the header reads "Cada 30 minutos".
         lbRegSimultaneos.Text = String.Format("Cada {0} minutos", tiempo)
@@ -79,16 +79,16 @@ Public Class FConfiguracion
         ' Any other condition keeps the designer texts.
         Select Case condicion
 
-            Case Calcular_Ciclo_Periodo.Modalidad.CONDICIONALUMNOS.PORSEPARADO
+            Case Modalidad.CONDICIONALUMNOS.PORSEPARADO
                 Me.lbRegulares.Text = "Regulares"
                 Me.lbIrregulares.Text = "Irregulares"
-            Case Calcular_Ciclo_Periodo.Modalidad.CONDICIONALUMNOS.JUNTOS
+            Case Modalidad.CONDICIONALUMNOS.JUNTOS
                 lbRegulares.Text = "Alumnos"
                 Me.lbIrregulares.Text = "DESHABILITADO"
-            Case Calcular_Ciclo_Periodo.Modalidad.CONDICIONALUMNOS.SOLOREGULARES
+            Case Modalidad.CONDICIONALUMNOS.SOLOREGULARES
                 lbRegulares.Text = "Regulares"
                 Me.lbIrregulares.Text = "DESHABILITADO"
-            Case Calcular_Ciclo_Periodo.Modalidad.CONDICIONALUMNOS.SOLOIRREGULARES
+            Case Modalidad.CONDICIONALUMNOS.SOLOIRREGULARES
                 Me.lbRegulares.Text = "DESHABILITADO"
                 Me.lbIrregulares.Text = "Irregulares"
 
