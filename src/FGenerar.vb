@@ -144,10 +144,10 @@ Public Class FGenerar
             ' read. The date used is panel 1's start date.
             If Not InsertarAlumnosTipoInscripcion() Then Return
             listadoHorarios = ObtenerListadoHorarios()
-            ' An empty list sets cancelar, so every per-student loop returns at once and only the
-            ' summary is shown.
+            ' An empty list, or Nothing when the dialog was cancelled, sets cancelar, so no student
+            ' is assigned and only the summary is shown.
             If listadoHorarios Is Nothing OrElse listadoHorarios.Count = 0 Then cancelar = True
-            ColocarOrdenInscripcion(listadoHorarios, alumnosProcesados)
+            If Not cancelar Then ColocarOrdenInscripcion(listadoHorarios, alumnosProcesados)
             MostrarResumenFinal(alumnosProcesados)
 
         Catch
@@ -289,7 +289,7 @@ Public Class FGenerar
 
         Dim descripcion As Enumeradores.DESCRIPCION_INSCRIPCION = ObtenerDescripcionInscripcion()
         Dim fechaActual As Date = datosInscripcion.FechaInicio
-        Dim horaActual As Double = datosInscripcion.HoraInicio.TotalHours
+        Dim horaActual As Double = HoraHMM(datosInscripcion.HoraInicio)
         Dim contadorAlumnos As Int32 = 0
 
         For i As Integer = 0 To DTAlumnosInsertar.Rows.Count - 1
@@ -300,8 +300,8 @@ Public Class FGenerar
 
             ' Checked before inserting, so a slot that would end after HoraFin moves to HoraInicio
             ' of the next day. Weekends are not skipped.
-            If ExcedeHoraFin(horaActual, datosInscripcion.HoraFin.TotalHours) Then
-                horaActual = datosInscripcion.HoraInicio.TotalHours
+            If ExcedeHoraFin(horaActual, HoraHMM(datosInscripcion.HoraFin)) Then
+                horaActual = HoraHMM(datosInscripcion.HoraInicio)
                 fechaActual = fechaActual.AddDays(1)
             End If
 
@@ -330,11 +330,12 @@ Public Class FGenerar
     Private Function RegresarTipoAlumnosInscripcion(carrera As Carrera, tipoAlumno As String, ByRef DTAlumnosInsertar As DataTable) As Int16
         Dim dtAlumnos As DataTable = MSQL.RegresaAlumnosTipoAlumnoInscripcionBD(tipoAlumno, carrera.Clave, facultad, datosFacultad.CicloEscolar, datosFacultad.Grado, datosFacultad.Nivel, ObtenerDescripcionInscripcion)
 
+        If dtAlumnos Is Nothing OrElse dtAlumnos.Rows.Count = 0 Then Return -1
+
         Dim resultadosFiltro As DataRow() = dtAlumnos.Select("procesado = 0")
         ' Clone keeps the columns on an empty result, so callers can still read the table.
         DTAlumnosInsertar = If(resultadosFiltro.Length > 0, resultadosFiltro.CopyToDataTable, dtAlumnos.Clone())
 
-        If dtAlumnos Is Nothing OrElse dtAlumnos.Rows.Count = 0 Then Return -1
         If DTAlumnosInsertar Is Nothing OrElse DTAlumnosInsertar.Rows.Count = 0 Then Return 0
 
         Return 1
@@ -358,6 +359,13 @@ Public Class FGenerar
         nminutos = nminutos Mod 60
         hora = CDbl(nhora + CType(nminutos, Double) / 100)
     End Sub
+
+    ''' <summary>
+    ''' A time of day as H.MM, the form SumarMinutos and ExcedeHoraFin read: 09:30 gives 9.3.
+    ''' </summary>
+    Private Function HoraHMM(hora As TimeSpan) As Double
+        Return hora.Hours + hora.Minutes / 100
+    End Function
 
     ''' <summary>
     ''' Turns both H.MM values into minutes and asks whether a slot starting at horaActual would run
