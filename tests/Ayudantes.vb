@@ -67,7 +67,8 @@ Friend Class Dialogos
             Inesperadas.Add(ventana.Text & ": " & texto)
             ventana.Close()
         Else
-            respuestas.Dequeue()(ventana)
+            ' Posted, so that the tick ends first and the timer answers the windows this answer opens.
+            ventana.BeginInvoke(respuestas.Dequeue(), ventana)
         End If
     End Sub
 
@@ -77,13 +78,10 @@ Friend Class Dialogos
     End Function
 
     ''' <summary>
-    ''' Presses the message box's button that gives this result.
+    ''' Answers the message box with this result, as its button of that result does.
     ''' </summary>
     Public Shared Function Boton(resultado As DialogResult) As Action(Of Form)
-        Return Sub(ventana)
-                   Dim botones = CType(ventana.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ventana), Button())
-                   botones.First(Function(b) b IsNot Nothing AndAlso b.DialogResult = resultado).PerformClick()
-               End Sub
+        Return Sub(ventana) ventana.DialogResult = resultado
     End Function
 
     Public Shared ReadOnly Si As Action(Of Form) = Boton(DialogResult.Yes)
