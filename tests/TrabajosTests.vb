@@ -54,6 +54,17 @@ Public Class TrabajosTests
         panel.dtpHoraFin.Checked = True
     End Sub
 
+    ''' <summary>
+    ''' Civil engineering's ordinary students together, by date and hour, from 11 to 13 January.
+    ''' </summary>
+    Private Sub IniciarCivilConHoras(inicio As TimeSpan, fin As TimeSpan, minutos As String)
+        Iniciar(Ordinarios, Juntos, FechaYHora)
+        Elegir("L", 101)
+        Fechas(ventana.ControlDatosInscripcion1, #1/11/2027#, #1/13/2027#)
+        Horas(ventana.ControlDatosInscripcion1, inicio, fin)
+        ventana.ControlDatosTiempos1.cbxTiempo.SelectedItem = minutos
+    End Sub
+
     Private Sub Generar(ParamArray respuestas() As Action(Of Form))
         dialogos.Agregar(respuestas)
         ventana.b_calcular.PerformClick()
@@ -213,11 +224,7 @@ Public Class TrabajosTests
 
     <Fact>
     Public Sub Fecha_y_hora_asigna_los_turnos_que_el_dialogo_confirma()
-        Iniciar(Ordinarios, Juntos, FechaYHora)
-        Elegir("L", 101)
-        Fechas(ventana.ControlDatosInscripcion1, #1/11/2027#, #1/13/2027#)
-        Horas(ventana.ControlDatosInscripcion1, New TimeSpan(9, 30, 0), New TimeSpan(11, 0, 0))
-        ventana.ControlDatosTiempos1.cbxTiempo.SelectedItem = "15"
+        IniciarCivilConHoras(New TimeSpan(9, 30, 0), New TimeSpan(11, 0, 0), "15")
 
         ' 3 days of 6 slots for 14 students: 1 per slot; the user makes it 2.
         Dim mostrado As String = Nothing
@@ -238,11 +245,7 @@ Public Class TrabajosTests
 
     <Fact>
     Public Sub Cancelar_en_el_dialogo_no_asigna_y_muestra_el_resumen()
-        Iniciar(Ordinarios, Juntos, FechaYHora)
-        Elegir("L", 101)
-        Fechas(ventana.ControlDatosInscripcion1, #1/11/2027#, #1/13/2027#)
-        Horas(ventana.ControlDatosInscripcion1, New TimeSpan(9, 0, 0), New TimeSpan(11, 0, 0))
-        ventana.ControlDatosTiempos1.cbxTiempo.SelectedItem = "30"
+        IniciarCivilConHoras(New TimeSpan(9, 0, 0), New TimeSpan(11, 0, 0), "30")
         Generar(Dialogos.Si, Sub(f) DirectCast(f, FConfiguracion).b_cancelar.PerformClick(), Dialogos.Si)
 
         Assert.Empty(Asignaciones().Rows)
