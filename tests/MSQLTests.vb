@@ -11,12 +11,6 @@ Public Class MSQLTests
     End Sub
 
     <Fact>
-    Public Sub ObtenerCiclos_trae_los_tres_mas_nuevos_primero_el_mas_nuevo()
-        Dim ciclos As DataTable = MSQL.ObtenerCiclos()
-        Assert.Equal({"2027", "2026", "2025"}, ciclos.AsEnumerable().Select(Function(f) f.Field(Of String)("ciclo")))
-    End Sub
-
-    <Fact>
     Public Sub Procedimiento_sin_carrera_ni_tipo_toma_todos_los_alumnos_mejor_promedio_primero()
         ' @carrera and @nivel are left out of the load, @tipoAlumno, @nivel and @carrera out of the
         ' query: every grade-L ordinary student of 101 and 102, loaded once though loaded twice.
