@@ -344,6 +344,8 @@ Public Class FGenerar
     Private Sub ActualizaLbEspera(texto As String)
         lbEspera.Text = texto
         lbEspera.Refresh()
+        ' Lets the window handle a press on Cancelar while the per-student loops run.
+        Application.DoEvents()
     End Sub
 
     ''' <summary>

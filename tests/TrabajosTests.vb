@@ -301,23 +301,20 @@ Public Class TrabajosTests
     <Fact>
     Public Sub Cancelar_en_la_ventana_detiene_la_asignacion_en_curso()
         Iniciar(Ordinarios, Juntos, SoloFecha)
-        Elegir("L", 0)
+        Elegir("L", 101)
         Fechas(ventana.ControlDatosInscripcion1, #1/11/2027#, #1/11/2027#)
 
-        ' While the warning about career 103 waits, the run is in progress; the user presses
-        ' Cancelar in the window, confirms, and then closes the warning.
-        Dim enCurso As Boolean
-        Generar(Dialogos.Si, Sub(aviso)
-                                 enCurso = ventana.lbEspera.Visible
-                                 dialogos.Agregar(Dialogos.Si)
-                                 GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ventana.b_cancelar, {EventArgs.Empty})
-                                 Assert.False(ventana.lbEspera.Visible)
-                                 aviso.DialogResult = DialogResult.OK
-                             End Sub)
-        Assert.True(enCurso)
-        Assert.Contains("CANCELAR PROCESO: ¿Está seguro que desea cancelar el Proceso?", dialogos.Mensajes)
-        Assert.Empty(Asignaciones().Rows)
-        Assert.Contains("Alumnos PROCESADOS: 0", ventana.tb_resultados.Text)
+        ' The user presses Cancelar while the label shows the fifth of the 14 students, and
+        ' confirms; the fifth is still assigned, the loop stops at the sixth.
+        AddHandler ventana.lbEspera.TextChanged,
+            Sub()
+                If ventana.lbEspera.Text.StartsWith("Alumnos: 5 ") Then ventana.BeginInvoke(New Action(AddressOf ventana.b_cancelar.PerformClick))
+            End Sub
+        Generar(Dialogos.Si, Dialogos.Si)
+        Assert.Equal("CANCELAR PROCESO: ¿Está seguro que desea cancelar el Proceso?", dialogos.Mensajes.Last())
+        Assert.Equal(Enumerable.Range(1, 5), Columna(Of Integer)(Asignaciones(), "orden"))
+        Assert.Contains("Alumnos PROCESADOS: 5", ventana.tb_resultados.Text)
+        Assert.False(ventana.lbEspera.Visible)
     End Sub
 
     <Fact>
