@@ -68,10 +68,11 @@ Public Class ControlDatosFacultad
     Private Sub LlenarComboBoxProceso(ciclo As String, periodo As String, grado As String)
         Dim DT As DataTable = mSQL.RegresaCalendarioProcesos(ciclo, periodo, grado)
         Try
-            ' With no rows the combobox is disabled and gets no placeholder.
+            ' With no rows the previous list is dropped, and the combobox is disabled with no
+            ' placeholder.
             If DT.Rows.Count = 0 Then
                 Mensajes.MensajeAviso("No se encontraron procesos de preinscripcion para el ciclo escolar seleccionado.", "NO SE ENCONTRÓ PROCESO")
-                cbxProceso.Enabled = False
+                VaciarCombobox(cbxProceso, True, False)
             Else
 
                 GenerarOpcionSeleccionar(DT)
@@ -182,8 +183,8 @@ Public Class ControlDatosFacultad
     End Function
 
     Private Function ValidaCombobox(combobox As ComboBox, texto As String) As Boolean
-        ' Only the placeholder at index 0 counts as no choice.
-        If combobox.SelectedIndex = 0 Then
+        ' The placeholder at index 0, or no selection at all, counts as no choice.
+        If combobox.SelectedIndex <= 0 Then
             Mensajes.MensajeAviso($"Es necesario seleccionar {texto}.", "SELECCIÓN REQUERIDA")
             Return False
         Else
@@ -204,6 +205,8 @@ Public Class ControlDatosFacultad
             cbxCarreras.DataSource = Nothing
             cbxCarreras.Items.Clear()
         End If
+        ' The processes depend on the grade too, so they are loaded again for the new one.
+        CbxPeriodos_SelectedIndexChanged(sender, e)
     End Sub
     Private Sub CbxCarrera_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbxCarreras.SelectedIndexChanged
         Dim carrera As String = ""
@@ -233,7 +236,7 @@ Public Class ControlDatosFacultad
         Dim periodo As String = ""
         Dim grado As String = cbxGrados.SelectedValue
 
-        If cbxPeriodos.SelectedIndex > 0 Then
+        If cbxPeriodos.SelectedIndex > 0 AndAlso cbxGrados.SelectedIndex > 0 Then
             periodo = cbxPeriodos.SelectedValue
             cbxProceso.Enabled = True
             LlenarComboBoxProceso(ciclo, periodo, grado)
@@ -247,10 +250,11 @@ Public Class ControlDatosFacultad
     Private Sub CbxProceso_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbxProceso.SelectedIndexChanged
         Dim proceso As Integer = 0
 
-        If cbxCarreras.SelectedIndex > 0 Then
+        ' The placeholder or no selection goes out as 0, which disables the panels.
+        If cbxProceso.SelectedIndex > 0 Then
             proceso = cbxProceso.SelectedValue
-            RaiseEvent CbxProcesosIndexChanged(proceso)
         End If
+        RaiseEvent CbxProcesosIndexChanged(proceso)
     End Sub
 
     Private Sub TbxNivel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbxNivel.KeyPress

@@ -119,12 +119,16 @@ Public Class TrabajosTests
             Assert.Equal({"Licenciatura", "Posgrado", "Seleccionar", "Tecnico"}, Textos(.cbxGrados).OrderBy(Function(t) t))
             Assert.Equal({"Seleccionar", "2027", "2026", "2025"}, Textos(.cbxCiclos))
 
-            .cbxGrados.SelectedValue = "P"
-            Assert.Equal({"DOCTORADO EN INGENIERIA", "MAESTRIA EN ESTRUCTURAS", "Seleccionar", "TODAS LAS CARRERAS"}, Textos(.cbxCarreras).OrderBy(Function(t) t))
             .cbxCiclos.SelectedValue = "2027"
             Assert.Equal({"Seleccionar", "EJ", "AD"}, Textos(.cbxPeriodos))
             .cbxPeriodos.SelectedValue = "EJ"
+            ' The processes wait for the grade, and follow it when it changes.
+            Assert.Empty(Textos(.cbxProceso))
+            .cbxGrados.SelectedValue = "P"
+            Assert.Equal({"DOCTORADO EN INGENIERIA", "MAESTRIA EN ESTRUCTURAS", "Seleccionar", "TODAS LAS CARRERAS"}, Textos(.cbxCarreras).OrderBy(Function(t) t))
             Assert.Equal({"Seleccionar", "INSCRIPCION POSGRADO - ORDINARIO (2027-01-12 - 2027-01-18)"}, Textos(.cbxProceso))
+            .cbxGrados.SelectedValue = "L"
+            Assert.Equal({"INSCRIPCION LICENCIATURA - EXTEMPORANEO (2027-01-21 - 2027-01-23)", "INSCRIPCION LICENCIATURA - ORDINARIO (2027-01-10 - 2027-01-20)", "Seleccionar"}, Textos(.cbxProceso).OrderBy(Function(t) t))
 
             dialogos.Agregar(Dialogos.Aceptar)
             .cbxCiclos.SelectedValue = "2025"
@@ -156,6 +160,18 @@ Public Class TrabajosTests
 
         ventana.ControlDatosFacultad1.cbxProceso.SelectedIndex = 0
         Assert.False(panel.Enabled)
+
+        ' The process alone decides, whether a career is chosen yet or not.
+        ventana.ControlDatosFacultad1.cbxCarreras.SelectedIndex = 0
+        ventana.ControlDatosFacultad1.cbxProceso.SelectedIndex = 1
+        Assert.True(panel.Enabled)
+
+        ' A period with no processes drops the other period's process.
+        dialogos.Agregar(Dialogos.Aceptar)
+        ventana.ControlDatosFacultad1.cbxPeriodos.SelectedValue = "AD"
+        Assert.Equal(0, dialogos.Pendientes)
+        Assert.Empty(Textos(ventana.ControlDatosFacultad1.cbxProceso))
+        Assert.False(panel.Enabled)
     End Sub
 
     <Fact>
@@ -176,8 +192,15 @@ Public Class TrabajosTests
             Tuple.Create(Of String, Action)("un grado", Sub() facultad.cbxGrados.SelectedValue = "L"),
             Tuple.Create(Of String, Action)("una carrera", Sub() facultad.cbxCarreras.SelectedValue = 101),
             Tuple.Create(Of String, Action)("un ciclo escolar", Sub() facultad.cbxCiclos.SelectedValue = "2027"),
-            Tuple.Create(Of String, Action)("un periodo", Sub() facultad.cbxPeriodos.SelectedValue = "EJ"),
-            Tuple.Create(Of String, Action)("un proceso", Sub() facultad.cbxProceso.SelectedIndex = 1),
+            Tuple.Create(Of String, Action)("un periodo", Sub()
+                                                               ' A period with no processes leaves none chosen.
+                                                               dialogos.Agregar(Dialogos.Aceptar)
+                                                               facultad.cbxPeriodos.SelectedValue = "AD"
+                                                           End Sub),
+            Tuple.Create(Of String, Action)("un proceso", Sub()
+                                                               facultad.cbxPeriodos.SelectedValue = "EJ"
+                                                               facultad.cbxProceso.SelectedIndex = 1
+                                                           End Sub),
             Tuple.Create(Of String, Action)("una fecha inicial", Sub() panel.dtpFechaInicial.Checked = True),
             Tuple.Create(Of String, Action)("una fecha final", Sub() panel.dtpFechaFinal.Checked = True),
             Tuple.Create(Of String, Action)("una hora de inicio", Sub() Horas(panel, New TimeSpan(11, 0, 0), New TimeSpan(9, 0, 0)))}
