@@ -201,16 +201,18 @@ Public Class FOpcionesMostrarControlesInicio
         Return True
     End Function
     ''' <summary>
-    ''' Runs after the dialog closes, so the next display starts with only the student type step
-    ''' visible.
+    ''' Runs after the dialog closes, so the next display starts on the student type step, the only
+    ''' one visible, with its buttons.
     ''' </summary>
     Private Sub InicializarVentanas()
+        numPanel = 0
         tlpTiposAlumno.Visible = True
         tlpCondicion.Visible = False
         tlpTipoAsignacion.Visible = False
 
         btnAnterior.Enabled = False
-        btnContinuar.Enabled = False
+        btnContinuar.Enabled = True
+        EstadoBotones()
     End Sub
     ''' <summary>
     ''' Back is enabled on any step other than 0, and on the last step Continue reads "Comenzar".

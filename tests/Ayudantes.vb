@@ -61,6 +61,8 @@ Friend Class Dialogos
         Dim ventana As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not atendidas.Contains(f))
         If ventana Is Nothing Then Return
         atendidas.Add(ventana)
+        ' Shown again once it has closed, the window is answered again.
+        AddHandler ventana.VisibleChanged, Sub() atendidas.Remove(ventana)
         Dim texto As String = TextoMensaje(ventana)
         If texto IsNot Nothing Then Mensajes.Add(ventana.Text & ": " & texto)
         If respuestas.Count = 0 Then

@@ -100,6 +100,20 @@ Public Class TrabajosTests
             Assert.True(asistente.tlpCondicion.Visible)
             Assert.Equal("Siguiente", asistente.btnContinuar.Text)
         End Using
+
+        ' Shown a second time, the wizard starts again at the student type.
+        Using asistente As New FOpcionesMostrarControlesInicio()
+            dialogos.Agregar(Dialogos.Modalidad(Ordinarios, Juntos, FechaYHora),
+                             Sub(f)
+                                 Dialogos.Modalidad(Extemporaneos, Nothing, SoloFecha)(f)
+                                 ' Closed here too, should its buttons do nothing.
+                                 f.DialogResult = DialogResult.Cancel
+                             End Sub)
+            asistente.MostrarDialogo()
+            Dim segunda As Modalidad = asistente.MostrarDialogo()
+            Assert.Equal(Modalidad.TIPOALUMNOS.EXTEMPORANEOS, segunda.Tipo)
+            Assert.Equal(Modalidad.MODOASIGNACION.SOLOFECHA, segunda.Modo)
+        End Using
     End Sub
 
     <Fact>
