@@ -321,7 +321,8 @@ Module MSQL
 
     Friend Function ConsultaAlumnos(LCarreras As List(Of Carrera), nivel As Short) As DataTable
         Dim LAlumnos As New DataTable
-        Dim carrera = If(LCarreras.Count > 1, "XXX", LCarreras(0).Clave)
+        ' Several careers go out as 0, which the query reads as every career.
+        Dim carrera = If(LCarreras.Count > 1, "0", LCarreras(0).Clave)
 
         ' The level filter compares against the next semester. For example, @nivel = 3 selects
         ' students whose semestre_actual is 2, and 0 turns the filter off. Results are ordered by

@@ -49,6 +49,13 @@ Public Class MSQLTests
     End Sub
 
     <Fact>
+    Public Sub ConsultaAlumnos_de_varias_carreras_trae_todas()
+        Dim alumnos As DataTable = MSQL.ConsultaAlumnos(New List(Of Carrera) From {New Carrera("101", "CIVIL"), New Carrera("102", "MECANICA")}, 0)
+        Assert.Equal({101, 102}, alumnos.AsEnumerable().Select(Function(f) CInt(f("clave_carrera"))).Distinct())
+        Assert.Equal(31, alumnos.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Una_sentencia_que_falla_llega_como_MSQL_dice()
         Dim civil As New DatosFacultad(ciclo, New List(Of Carrera) From {New Carrera("101", "CIVIL")}, "L", 1, 0)
         MSQL.InsertaAlumnosTipoAlumnoInscripcionBD(civil, #1/10/2027#, Enumeradores.DESCRIPCION_INSCRIPCION.MATERIAS)
