@@ -13,14 +13,15 @@ Module MSQL
     ''' rows.
     ''' </summary>
     Friend Sub ConsultaDatos(ByRef consulta As DataTable, txt_consulta As String)
-        Dim conexion As New SqlConnection(SqlConexion)
-        Dim comando As New SqlCommand(txt_consulta, conexion)
-        conexion.Open()
-        Dim adap As New SqlDataAdapter(comando)
+        Using conexion As New SqlConnection(SqlConexion)
+            Dim comando As New SqlCommand(txt_consulta, conexion)
+            conexion.Open()
+            Using adap As New SqlDataAdapter(comando)
 
-        adap.Fill(consulta)
-        conexion.Close()
-        adap.Dispose()
+                adap.Fill(consulta)
+                conexion.Close()
+            End Using
+        End Using
     End Sub
 
     ''' <summary>
@@ -28,20 +29,21 @@ Module MSQL
     ''' command's collection, so each call needs new parameter objects.
     ''' </summary>
     Friend Sub ConsultaDatos(ByRef consulta As DataTable, txt_consulta As String, ParamArray parametros() As SqlParameter)
-        Dim conexion As New SqlConnection(SqlConexion)
-        Dim comando As New SqlCommand(txt_consulta, conexion)
-        For Each parametro As SqlParameter In parametros
-            ' SqlClient does not send a parameter whose Value is Nothing. An empty string keeps
-            ' the parameter in the call. The caller's parameter object is changed in place.
-            If parametro.Value Is Nothing Then parametro.Value = ""
-            comando.Parameters.Add(parametro)
-        Next
-        conexion.Open()
-        Dim adap As New SqlDataAdapter(comando)
+        Using conexion As New SqlConnection(SqlConexion)
+            Dim comando As New SqlCommand(txt_consulta, conexion)
+            For Each parametro As SqlParameter In parametros
+                ' SqlClient does not send a parameter whose Value is Nothing. An empty string keeps
+                ' the parameter in the call. The caller's parameter object is changed in place.
+                If parametro.Value Is Nothing Then parametro.Value = ""
+                comando.Parameters.Add(parametro)
+            Next
+            conexion.Open()
+            Using adap As New SqlDataAdapter(comando)
 
-        adap.Fill(consulta)
-        conexion.Close()
-        adap.Dispose()
+                adap.Fill(consulta)
+                conexion.Close()
+            End Using
+        End Using
     End Sub
 
     ''' <summary>
