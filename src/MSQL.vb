@@ -54,7 +54,7 @@ Module MSQL
     Friend Function InsertaAlumnosTipoAlumnoInscripcionBD(datosFacultad As DatosFacultad, fecha As Date,
                                                           tipoInscripcion As Short) As Boolean
         Try
-            Using conexion As New SqlConnection(sqlConexion)
+            Using conexion As New SqlConnection(SqlConexion)
                 conexion.Open()
                 Using comando As New SqlCommand("Inserta_AlumnosTipoAlumnoInscripcion3", conexion)
                     With comando
@@ -173,7 +173,7 @@ Module MSQL
                                                    promedio As Double, generacion As Short) As Boolean
 
         Try
-            Using conexion As New SqlConnection(sqlConexion)
+            Using conexion As New SqlConnection(SqlConexion)
                 conexion.Open()
                 Using comando As New SqlCommand("Actualiza_PromedioInscripcion", conexion)
                     With comando
@@ -199,7 +199,7 @@ Module MSQL
     ''' </summary>
     Friend Function InsertaAlumnosFechaInscripcionBD(alumno As DataRow, fecha As Date,
                                                      hora As String, orden As Short,
-                                                     objDescrpcionInscripcion As Enumeradores.DESCRIPCION_INSCRIPCION) As Boolean
+                                                     descripcionInscripcion As Enumeradores.DESCRIPCION_INSCRIPCION) As Boolean
         Try
             Using conexion As New SqlConnection(SqlConexion)
                 conexion.Open()
@@ -216,7 +216,7 @@ Module MSQL
                         .Parameters.AddWithValue("@ciclo", alumno("clave_ciclo_escolar"))
                         .Parameters.AddWithValue("@periodo", alumno("periodo"))
                         .Parameters.AddWithValue("@tipo_alumno", alumno("tipo_alumno"))
-                        .Parameters.AddWithValue("@es_servicio", objDescrpcionInscripcion)
+                        .Parameters.AddWithValue("@es_servicio", descripcionInscripcion)
                         .Parameters.AddWithValue("@plan", alumno("clave_plan_estudios"))
                         .Parameters.AddWithValue("@carrera", alumno("clave_carrera"))
                         .Parameters.AddWithValue("@generacion", alumno("generacion"))
@@ -463,10 +463,10 @@ Module MSQL
                                     ORDER BY clave_ciclo_escolar DESC"
 
         Try
-            Dim Facade As New CiclosEscolaresFacade(SqlConexion)
+            Dim facade As New CiclosEscolaresFacade(SqlConexion)
             ConsultaDatos(dtResultado, query, New SqlParameter("@periodo", cicloEscolar.Periodo), New SqlParameter("@ciclo", cicloEscolar.Ciclo))
             ' When no earlier cycle exists, Rows(0) throws and the method returns Nothing.
-            Return Facade.Crear(dtResultado.Rows(0)("clave_ciclo_escolar"), dtResultado.Rows(0)("periodo"))
+            Return facade.Crear(dtResultado.Rows(0)("clave_ciclo_escolar"), dtResultado.Rows(0)("periodo"))
         Catch ex As Exception
             Return Nothing
         End Try
