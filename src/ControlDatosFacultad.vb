@@ -1,4 +1,3 @@
-Imports mSQL = Calcular_Orden_Inscripcion.MSQL
 Imports Calcular_Ciclo_Periodo
 Public Class ControlDatosFacultad
 
@@ -38,7 +37,7 @@ Public Class ControlDatosFacultad
     End Sub
 
     Private Sub LlenarComboboxGrados()
-        Dim DT As DataTable = mSQL.ObtenerGrados
+        Dim DT As DataTable = MSQL.ObtenerGrados
         Try
             GenerarOpcionSeleccionar(DT)
 
@@ -52,7 +51,7 @@ Public Class ControlDatosFacultad
     End Sub
 
     Private Sub LlenarComboBoxCarreras(grado As String)
-        Dim DT As DataTable = mSQL.ObtenerCarrerasVigentes(grado)
+        Dim DT As DataTable = MSQL.ObtenerCarrerasVigentes(grado)
         Try
             GenerarOpcionSeleccionar(DT, "TODAS LAS CARRERAS")
 
@@ -66,7 +65,7 @@ Public Class ControlDatosFacultad
     End Sub
 
     Private Sub LlenarComboBoxProceso(ciclo As String, periodo As String, grado As String)
-        Dim DT As DataTable = mSQL.RegresaCalendarioProcesos(ciclo, periodo, grado)
+        Dim DT As DataTable = MSQL.RegresaCalendarioProcesos(ciclo, periodo, grado)
         Try
             ' With no rows the previous list is dropped, and the combobox is disabled with no
             ' placeholder.
@@ -88,7 +87,7 @@ Public Class ControlDatosFacultad
     End Sub
 
     Private Sub LlenarComboBoxCiclosEscolares()
-        Dim DT As DataTable = mSQL.ObtenerCiclos
+        Dim DT As DataTable = MSQL.ObtenerCiclos
         Try
             GenerarOpcionSeleccionar(DT)
 
@@ -102,7 +101,7 @@ Public Class ControlDatosFacultad
     End Sub
 
     Private Sub LlenarComboBoxPeriodos(ciclo As String)
-        Dim DT As DataTable = mSQL.ObtenerPeriodos(ciclo)
+        Dim DT As DataTable = MSQL.ObtenerPeriodos(ciclo)
         Try
             GenerarOpcionSeleccionar(DT)
 
@@ -146,7 +145,7 @@ Public Class ControlDatosFacultad
             ValidaCombobox(cbxPeriodos, "un periodo") AndAlso
             ValidaCombobox(cbxProceso, "un proceso")) Then
 
-            Dim CEfacade As New CiclosEscolaresFacade(mSQL.SqlConexion)
+            Dim CEfacade As New CiclosEscolaresFacade(MSQL.SqlConexion)
             Dim CE As CicloEscolar = CEfacade.Crear(cbxCiclos.SelectedValue, cbxPeriodos.SelectedValue)
             Dim carreras As List(Of Carrera) = RegresaCarrerasParaCalcular()
             ' Empty text gives level 0. KeyPress limits typing to two digits, so typed values fall
