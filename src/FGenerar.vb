@@ -48,10 +48,10 @@ Public Class FGenerar
 
     Private Sub CargarDatosInscripcion(proceso As Integer)
         ' A process number of 0 or less means nothing is selected, which disables the panels.
-        Dim ProcesoSelccionado As Boolean = proceso > 0
-        ControlDatosInscripcion1.HabilitarControl(ProcesoSelccionado, proceso)
+        Dim procesoSeleccionado As Boolean = proceso > 0
+        ControlDatosInscripcion1.HabilitarControl(procesoSeleccionado, proceso)
         If EsDoblePanel Then
-            ControlDatosInscripcion2.HabilitarControl(ProcesoSelccionado, proceso)
+            ControlDatosInscripcion2.HabilitarControl(procesoSeleccionado, proceso)
         End If
     End Sub
 
@@ -138,7 +138,7 @@ Public Class FGenerar
         Try
             cancelar = False
 
-            Dim listadoHorarios As New List(Of Horario)
+            Dim listadoHorarios As List(Of Horario)
             Dim alumnosProcesados As Int64 = 0
             ' Students must be loaded for this enrolment type before the per-career lists are
             ' read. The date used is panel 1's start date.
@@ -357,9 +357,9 @@ Public Class FGenerar
         Dim minutos As Double = hora - nhora
         Dim nminutos As Int32 = CInt(minutos * 100)
         nminutos = nminutos + tiempo
-        nhora = nhora + CInt(nminutos \ 60)
+        nhora = nhora + nminutos \ 60
         nminutos = nminutos Mod 60
-        hora = CDbl(nhora + CType(nminutos, Double) / 100)
+        hora = nhora + nminutos / 100
     End Sub
 
     ''' <summary>
@@ -444,7 +444,7 @@ Public Class FGenerar
             End If
 
             If Not ds.Tables(1) Is Nothing AndAlso ds.Tables(1).Rows.Count > 0 AndAlso CStr(ds.Tables(1).Rows(0).Item(0)).Trim <> "0" Then
-                'El valor es 0 cuando no hay diferincia, de lo contrario trae el ID del alumno diferente
+                'El valor es 0 cuando no hay diferencia, de lo contrario trae el ID del alumno diferente
                 resultados += "Existen diferencias entre los PRE-INSCRITOS y Alumnos con FECHA DE INSCRIPCIÓN " & vbCrLf & vbCrLf
                 For i As Int32 = 0 To ds.Tables(1).Rows.Count - 1
                     resultados = resultados & ds.Tables(1).Rows(i).Item(0) & vbCrLf
