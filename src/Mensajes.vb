@@ -20,15 +20,12 @@ Module Mensajes
     ''' Returns the raw result instead of a Boolean so the caller can tell No apart from Cancel.
     ''' </summary>
     Friend Function MensajePreguntaCancelar(texto As String, titulo As String) As DialogResult
-        Dim resultado As DialogResult = MessageBox.Show(texto, titulo, MessageBoxButtons.YesNoCancel,
-                                                        MessageBoxIcon.Question)
-        Return resultado
+        Return MessageBox.Show(texto, titulo, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
     End Function
 
     Friend Sub MensajeError(texto As String)
-        Dim d As DialogResult
-        d = MessageBox.Show(texto, "ERROR", MessageBoxButtons.OK,
-                            MessageBoxIcon.Error)
+        MessageBox.Show(texto, "ERROR", MessageBoxButtons.OK,
+                        MessageBoxIcon.Error)
     End Sub
 
     ''' <summary>
@@ -36,30 +33,26 @@ Module Mensajes
     ''' on the field to correct.
     ''' </summary>
     Friend Sub MensajeError(texto As String, control As Control)
-        Dim d As DialogResult
-        d = MessageBox.Show(texto, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        MessageBox.Show(texto, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
         control.Focus()
         control.Select()
     End Sub
 
     Friend Sub MensajeAviso(texto As String, titulo As String)
-        Dim d As DialogResult
-        d = MessageBox.Show(texto, titulo, MessageBoxButtons.OK,
-                            MessageBoxIcon.Warning)
+        MessageBox.Show(texto, titulo, MessageBoxButtons.OK,
+                        MessageBoxIcon.Warning)
     End Sub
 
     Friend Sub MensajeAviso(texto As String, titulo As String, control As Control)
-        Dim d As DialogResult
-        d = MessageBox.Show(texto, titulo, MessageBoxButtons.OK,
-                            MessageBoxIcon.Warning)
+        MessageBox.Show(texto, titulo, MessageBoxButtons.OK,
+                        MessageBoxIcon.Warning)
         control.Focus()
         control.Select()
     End Sub
 
     Friend Sub MensajeInformacion(texto As String, titulo As String)
-        Dim d As DialogResult
-        d = MessageBox.Show(texto, titulo, MessageBoxButtons.OK,
-                            MessageBoxIcon.Information)
+        MessageBox.Show(texto, titulo, MessageBoxButtons.OK,
+                        MessageBoxIcon.Information)
     End Sub
 
 End Module
