@@ -1,16 +1,14 @@
 Option Strict On
 Option Explicit On
 
-Imports Calcular_Ciclo_Periodo
-
 Public Class FConfiguracion
 
 #Region "Declaración de Variables"
 
-    Private lHorarios As List(Of Horario) 'lista que conttendra los horarios para cada carrera, inicializado en el constructor
+    Private lHorarios As List(Of Horario) 'lista que contendrá los horarios para cada carrera, inicializado en el constructor
     Private facultad As String 'nombre de la facultad
-    Private datosInscripcion As DatosInscripcion 'Variable que debe de traer todos los datos para Inscripcion de Irregulares, se carga en el constructor
-    Private datosInscripcion2 As DatosInscripcion 'Variable que debe de traer todos los datos para Inscripcion de Regulares, se carga en el constructor
+    Private datosInscripcion As DatosInscripcion 'Variable que debe de traer todos los datos para Inscripcion de Regulares, se carga en el constructor
+    Private datosInscripcion2 As DatosInscripcion 'Variable que debe de traer todos los datos para Inscripcion de Irregulares, se carga en el constructor
 
 #End Region
 
@@ -65,7 +63,7 @@ Public Class FConfiguracion
 
 #End Region
 
-#Region "Métodos Privdos"
+#Region "Métodos Privados"
 
     Private Sub InicializarEncabezados(ByVal condicion As Modalidad.CONDICIONALUMNOS, ByVal tiempo As Int16)
 
@@ -109,7 +107,7 @@ Public Class FConfiguracion
             Me.panelConfiguracion.Controls.SetChildIndex(configuracionControl, 0)
 
 
-            'Iniciaizar los datos
+            'Inicializar los datos
             configuracionControl.LlenarDatos(h)
 
             Dim panelLin As New Panel

@@ -1,4 +1,3 @@
-Imports Calcular_Ciclo_Periodo
 Public Class FOpcionesMostrarControlesInicio
 
 #Region "Declaraciones"
